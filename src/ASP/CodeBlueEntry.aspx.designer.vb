@@ -737,6 +737,10 @@ Namespace ASP
             __parser.AddParsedSubObject(__ctrl3)
             Dim __ctrl4 As ListItem = Me.__BuildControl__control36()
             __parser.AddParsedSubObject(__ctrl4)
+            ' Mono's HtmlSelect clears its options on every DataBind, data source or not: bind them back from this one
+            __ctrl.DataSource = New ListItem() {__ctrl1, __ctrl2, __ctrl3, __ctrl4}
+            __ctrl.DataTextField = "Text"
+            __ctrl.DataValueField = "Value"
             Return __ctrl
         End Function
 
@@ -1200,7 +1204,8 @@ Namespace ASP
             Me.UpdatePanel2 = __ctrl
             __ctrl.ContentTemplate = New CompiledTemplateBuilder(New BuildTemplateMethod(AddressOf Me.__BuildControl__control4))
             __ctrl.ID = "UpdatePanel2"
-            CType(__ctrl, IAttributeAccessor).SetAttribute("style", "width:100%;height:100%;")
+            ' Mono's UpdatePanel is no IAttributeAccessor: the cast aborts the server process there
+            If TypeOf __ctrl Is IAttributeAccessor Then CType(__ctrl, IAttributeAccessor).SetAttribute("style", "width:100%;height:100%;")
             Return __ctrl
         End Function
 
@@ -1317,7 +1322,8 @@ Namespace ASP
             Me.UpdatePanel3 = __ctrl
             __ctrl.ContentTemplate = New CompiledTemplateBuilder(New BuildTemplateMethod(AddressOf Me.__BuildControl__control62))
             __ctrl.ID = "UpdatePanel3"
-            CType(__ctrl, IAttributeAccessor).SetAttribute("style", "width:100%;height:100%;")
+            ' Mono's UpdatePanel is no IAttributeAccessor: the cast aborts the server process there
+            If TypeOf __ctrl Is IAttributeAccessor Then CType(__ctrl, IAttributeAccessor).SetAttribute("style", "width:100%;height:100%;")
             Me.__BuildControl__control63(__ctrl.Triggers)
             Return __ctrl
         End Function

@@ -10,6 +10,7 @@ Imports Cylaza.Mediware.CAS.Domain
 
 Partial Class Casualty_CodeBlueEntry
     Inherits System.Web.UI.Page
+    Implements System.Web.SessionState.IRequiresSessionState
 
 
     Dim _DtDoct As New DataTable
