@@ -11,11 +11,13 @@
     <script type="text/javascript" src="<%=StrActive %>Scripts/JsGridView.js?v=<%=Session("Version") %>"></script>
     <link href="<%=StrActive %>App_Themes/Maintheme/Images/Theme1/jquery-ui.css" rel="stylesheet" type="text/css" />
     <script language="javascript" type="text/javascript" src="<%=StrActive %>Scripts/jquery.blockUI.js"></script>
+    <script type="text/javascript" src="<%=StrActive %>Scripts/jquery-ui-timepicker-addon.js"></script>
+    <link href="<%=StrActive %>Scripts/jquery-ui-timepicker-addon.css" rel="stylesheet" type="text/css" />
     <script language="javascript" type="text/javascript" src="../Include/JS/Disablebackspace.js"></script>
     <link type="text/css" href="../Include/css/StyleSheet.css" rel="stylesheet" />
     <script type="text/javascript">
         function loadkeys(e) {
-            if (e.keyCode == 115 && e.altKey) {
+            if (e.keyCode == 83 && e.altKey) {
                 e.keyCode = 0;
                 event.returnValue = false;
                 $('#<%=btSave.ClientID%>').click();
@@ -27,6 +29,9 @@
                 document.getElementById("CloseButton").click();
             }
         }
+        $(document).on('click', '#CloseButton', function () {
+            window.close();
+        });
         function InitializeItemControls() {
             $('#TxtStaff').autocomplete({
                 source: function (request, response) {
@@ -52,8 +57,29 @@
                         return;
                     }
                     $('#TxtStaff').val(i.item.label);
-                    $('#hidStaffCode').val(i.item.value);
-                    $('#hidStaffName').val(i.item.label);
+                    $('#hidFootStaffCode').val(i.item.value);
+                    $('#hidFootStaffName').val(i.item.label);
+                }
+            });
+            $('#TxtDepartmentlist').autocomplete({
+                source: function (request, response) {
+                    $.ajax({
+                        type: "POST",
+                        contentType: "application/json; charset=utf-8",
+                        url: "CodeBlueEntry.aspx/GetDepartment",
+                        data: JSON.stringify({ prefixText: request.term }),
+                        dataType: "json",
+                        success: function (data) {
+                            response(data.d);
+                        }
+                    });
+                },
+                minLength: 1,
+                select: function (event, i) {
+                    event.preventDefault();
+                    $('#TxtDepartmentlist').val(i.item.label);
+                    $('#TxtFootDepartmentlist').val(i.item.label);
+                    $('#hidFootDepartmentCode').val(i.item.value);
                 }
             });
             $('#TxtArrivedTime').change(function () {
@@ -62,7 +88,7 @@
                     $("#TxtArrivedTime").val("");
                 }
                 else {
-                    if (!MinTimeReached('#TxtArrivedTime', '#txtDocName')) {
+                    if (!MinTimeReached('#TxtArrivedTime', '#TxtCalledDateTime')) {
                         ValidationWindow("Time Should be less than called Time", "TxtArrivedTime");
                         $("#TxtArrivedTime").val("");
                     }

@@ -23,6 +23,22 @@ Partial Class Casualty_CodeBlueEntry
     Private _PatProcBll As IPProcRequestBLL = New IPProcRequestBLL()
     Public Timeval As String = ""
 
+    ''' <summary>
+    ''' Staff for the entry row's look-up: doctors (ScriptCode "D"), nurses ("N") or both
+    ''' </summary>
+    <System.Web.Services.WebMethod()> _
+    Public Shared Function GetStaff(ByVal prefixText As String, ByVal ScriptCode As String) As Object
+        Return New DoctorBLL().GetStaff(prefixText, ScriptCode)
+    End Function
+
+    ''' <summary>
+    ''' Departments for the entry row's look-up
+    ''' </summary>
+    <System.Web.Services.WebMethod()> _
+    Public Shared Function GetDepartment(ByVal prefixText As String) As Object
+        Return New IPProcRequestBLL().GetDepartment(prefixText)
+    End Function
+
     Private Sub FillRepeater(Optional ByVal _codeBlueNo As String = "")
 
         Dim _codeBluebll As CACodeBlueBLL = New CACodeBlueBLL()
@@ -542,7 +558,7 @@ Partial Class Casualty_CodeBlueEntry
                     Dim SerialNo As Integer
                     _objdt.Clear()
                     For SerialNo = 0 To RptProcedReq.Items.Count - 1
-                        If e.CommandArgument = (CType(.Items(SerialNo).FindControl("hidSLno"), HtmlInputHidden)).Value Then
+                        If e.CommandArgument = (CType(.Items(SerialNo).FindControl("hidItemSlno"), HtmlInputHidden)).Value Then
 
                             Dim _ctlTarget As Control
                             _ctlTarget = RptProcedReq.Controls.Item(RptProcedReq.Controls.Count - 1).Controls(0)
