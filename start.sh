@@ -9,7 +9,7 @@ run="$top/.run"   # logs, pid files and the nginx configuration; not tracked
 port=${PORT:-8080}
 fcgi_port=${FCGI_PORT:-9000}
 
-packages=(postgresql mono-fastcgi-server4 nginx-light llvm-14 libjs-jquery libjs-jquery-ui libjs-jquery-blockui
+packages=(postgresql mono-fastcgi-server4 nginx-light llvm-14 curl libjs-jquery libjs-jquery-ui libjs-jquery-blockui
           libjs-jquery-timepicker chromium chromium-driver)
 if ! dpkg -s "${packages[@]}" >/dev/null 2>&1; then
   export DEBIAN_FRONTEND=noninteractive
