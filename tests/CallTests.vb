@@ -88,6 +88,7 @@ Public Class CallTests
         Assert.Matches("^" & page.CallDate & " \d\d:\d\d [AP]M$", page.Field("TxtCalledDateTime").GetAttribute("value"))
 
         page.Field("TxtArrivedTime").Click()
+        page.Driver.FindElement(By.CssSelector("#ui-datepicker-div .ui-datepicker-current")).Click()
         page.Driver.FindElement(By.CssSelector("#ui-datepicker-div .ui-datepicker-close")).Click()
         Assert.Matches("^\d\d:\d\d [AP]M$", page.Field("TxtArrivedTime").GetAttribute("value"))
     End Sub

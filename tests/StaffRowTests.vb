@@ -23,6 +23,7 @@ Public Class StaffRowTests
         page.SetValue("TxtArrivedTime", "10:40 AM")
         page.PostBack("imgAdd")
         Assert.Equal("Invalid Staff Data", page.Warning())
+        Assert.Equal("10:40 AM", page.Field("TxtArrivedTime").GetAttribute("value"))
 
         page.Choose("TxtStaff", "Ani", "Anil Kumar")
         page.SetValue("TxtArrivedTime", "")
@@ -47,10 +48,11 @@ Public Class StaffRowTests
         Assert.Equal("Emergency Medicine", page.Field("TxtDepartmentlist").GetAttribute("value"))
         Assert.Equal("O", page.Field("TxtStaffType").GetAttribute("value"))
         Assert.Equal("Porter Ravi", page.Field("TxtStaff").GetAttribute("value"))
-        page.SetValue("TxtArrivedTime", "11:05 AM")
+        Assert.Equal("10:50 AM", page.Field("TxtArrivedTime").GetAttribute("value"))
+        page.Choose("TxtDepartmentlist", "Car", "Cardiology")
         page.PostBack("imgAdd")
 
-        Assert.Equal({"1 Intensive Care Nurse Asha Varghese 10:45 AM", "2 Emergency Medicine Others Porter Ravi 11:05 AM"},
+        Assert.Equal({"1 Intensive Care Nurse Asha Varghese 10:45 AM", "2 Cardiology Others Porter Ravi 10:50 AM"},
                      page.Rows("Rptprocedreqdiv"))
     End Sub
 

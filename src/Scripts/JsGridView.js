@@ -42,11 +42,13 @@ function DrawPicker() {
     ChangeTypemandatory();
 }
 
-// The arrival time picker's earliest time: the called time that HidMinTime holds ("00:00" when there is none)
+// The arrival time picker's earliest time: the called time that HidMinTime holds ("00:00" when there is none);
+// setting it on a filled field rewrites the field and starts its change check, so it is set on the field emptied
+// and the arrival time is put back
 function SetDateTimePicker() {
     DrawPicker();
-    var minTime = $('#HidMinTime').val();
-    $('#TxtArrivedTime.hasDatepicker').timepicker('option', 'minTime', isValidTime(minTime) ? minTime : null);
+    var minTime = $('#HidMinTime').val(), arrived = $('#TxtArrivedTime').val();
+    $('#TxtArrivedTime.hasDatepicker').val('').timepicker('option', 'minTime', isValidTime(minTime) ? minTime : null).val(arrived);
 }
 
 // Nurses and doctors are looked up by name; the name of another person is typed, and kept as it is
