@@ -81,6 +81,39 @@ Public Class CallTests
     End Sub
 
     <Fact>
+    Public Sub Save_ANewCallAfterAChangedCallSavedOrAfterBack_IsStoredApart()
+        page.SetValue("TxtCalledDateTime", page.CallDate & " 10:00 AM")
+        page.Field("txtRemarks").SendKeys("first")
+        page.AddStaff("Cardiology", "D", "Anil Kumar", "10:10 AM")
+        page.PostBack("btSave")
+        page.OpenPreviousCall(0)
+        page.PostBack("btSave")
+
+        page.SetValue("TxtCalledDateTime", page.CallDate & " 11:00 AM")
+        page.Field("txtRemarks").SendKeys("second")
+        page.AddStaff("Intensive Care", "N", "Asha Varghese", "11:10 AM")
+        page.PostBack("btSave")
+        page.OpenPreviousCall(0)
+        page.PostBack("btnView")
+        page.PostBack("btBack")
+
+        page.SetValue("TxtCalledDateTime", page.CallDate & " 12:00 PM")
+        page.Field("txtRemarks").SendKeys("third")
+        page.AddStaff("Emergency Medicine", "O", "Porter Ravi", "12:10 PM")
+        page.PostBack("btSave")
+
+        page.PostBack("btnView")
+        Assert.Equal(3, page.Rows("RptitemDetails").Count)
+        Dim expected = {"third", "1 Emergency Medicine Others Porter Ravi 12:10 PM", "second", "1 Intensive Care Nurse Asha Varghese 11:10 AM",
+                        "first", "1 Cardiology Doctor Anil Kumar 10:10 AM"}
+        For row As Integer = 0 To 2
+            page.OpenPreviousCall(row)
+            Assert.Equal(expected(2 * row), page.Field("txtRemarks").GetAttribute("value"))
+            Assert.Equal({expected(2 * row + 1)}, page.Rows("Rptprocedreqdiv"))
+        Next
+    End Sub
+
+    <Fact>
     Public Sub Pickers_FillTheReadOnlyCalledTimeAndArrivalTime()
         page.Field("TxtCalledDateTime").Click()
         page.Driver.FindElement(By.CssSelector("#ui-datepicker-div .ui-datepicker-current")).Click()

@@ -242,6 +242,8 @@ Partial Class Casualty_CodeBlueEntry
             If _blnIsSaved Then
                 _genFuncSave.RunScript(Me, "ShowSuccess();")
                 FillRepeater()
+                hdnedit.Value = ""
+                Div_CBNo.InnerText = ""
                 TxtCalledDateTime.Value = ""
                 txtRemarks.Value = ""
                 btSave.Enabled = True
@@ -791,6 +793,8 @@ Partial Class Casualty_CodeBlueEntry
         btBack.Visible = False
         TxtCalledDateTime.Focus()
         FillRepeater()
+        hdnedit.Value = ""
+        Div_CBNo.InnerText = ""
     End Sub
 
 
