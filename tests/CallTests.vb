@@ -14,9 +14,9 @@ Public Class CallTests
     <Fact>
     Public Sub Save_StoresTheCallWithADoctorAndAnOthersRow_ListedInPreviousCalls()
         page.SetValue("TxtCalledDateTime", page.CallDate & " 10:30 AM")
-        page.Field("txtRemarks").SendKeys("Cardiac arrest")
+        page.Field("txtRemarks").SendKeys("Cardiac arrest &lt;b&gt;")
         page.AddStaff("Cardiology", "D", "Anil Kumar", "10:40 AM")
-        page.AddStaff("Emergency Medicine", "O", "Porter Ravi", "10:45 AM")
+        page.AddStaff("Emergency Medicine", "O", "Porter &amp; Ravi", "10:45 AM")
 
         page.PostBack("btSave")
         Assert.True(page.Field("divSaveMessage").Displayed)
@@ -26,9 +26,9 @@ Public Class CallTests
         Dim calls As List(Of String) = page.Rows("RptitemDetails")
         Assert.Single(calls)
         Assert.Contains("Ward 7", calls(0))
-        Assert.Contains(page.CallDate & " 10:30 AM Cardiac arrest", calls(0))
+        Assert.Contains(page.CallDate & " 10:30 AM Cardiac arrest &lt;b&gt;", calls(0))
         page.PostBackOnRow("imgView", 0)
-        Assert.Equal({"1 Cardiology Doctor Anil Kumar 10:40 AM", "2 Emergency Medicine Others Porter Ravi 10:45 AM"},
+        Assert.Equal({"1 Cardiology Doctor Anil Kumar 10:40 AM", "2 Emergency Medicine Others Porter &amp; Ravi 10:45 AM"},
                      page.Rows("Rptprocedreqdiv"))
     End Sub
 

@@ -312,7 +312,7 @@ Namespace ASP
             target.SetDataBoundString(3, Convert.ToString(IIf(Container.DataItem("CBC_ATTENDTYPE").ToString().Trim() = "O", "Others", ""), CultureInfo.CurrentCulture))
             target.SetDataBoundString(4, Convert.ToString(IIf(IIf(IsDBNull(Container.DataItem("CBC_ATTENDDOCODE")), "", Container.DataItem("CBC_ATTENDDOCODE").ToString().Trim()) <> "", Container.DataItem("doctorName"), ""), CultureInfo.CurrentCulture))
             target.SetDataBoundString(5, Convert.ToString(IIf(IIf(IsDBNull(Container.DataItem("CBC_ATTENDNRSLNO")), "", Container.DataItem("CBC_ATTENDNRSLNO").ToString().Trim()) <> "", Container.DataItem("NurseName"), ""), CultureInfo.CurrentCulture))
-            target.SetDataBoundString(6, Convert.ToString(IIf(IIf(IsDBNull(Container.DataItem("CBC_ATTENDPERSON")), "", Container.DataItem("CBC_ATTENDPERSON").ToString().Trim()) <> "", Container.DataItem("CBC_ATTENDPERSON"), ""), CultureInfo.CurrentCulture))
+            target.SetDataBoundString(6, HttpUtility.HtmlEncode(Convert.ToString(IIf(IIf(IsDBNull(Container.DataItem("CBC_ATTENDPERSON")), "", Container.DataItem("CBC_ATTENDPERSON").ToString().Trim()) <> "", Container.DataItem("CBC_ATTENDPERSON"), ""), CultureInfo.CurrentCulture)))
             target.SetDataBoundString(7, Convert.ToString(Container.DataItem("AttendTime"), CultureInfo.CurrentCulture))
         End Sub
 
@@ -1005,7 +1005,7 @@ Namespace ASP
         Public Sub __DataBind__control54(ByVal sender As Object, ByVal e As EventArgs)
             Dim target As DataBoundLiteralControl = CType(sender, DataBoundLiteralControl)
             Dim Container As RepeaterItem = CType(target.BindingContainer, RepeaterItem)
-            target.SetDataBoundString(0, Convert.ToString(Container.DataItem("CBC_CALLEDPERSON"), CultureInfo.CurrentCulture))
+            target.SetDataBoundString(0, HttpUtility.HtmlEncode(Convert.ToString(Container.DataItem("CBC_CALLEDPERSON"), CultureInfo.CurrentCulture)))
         End Sub
 
         <DebuggerNonUserCode()> _
@@ -1069,7 +1069,7 @@ Namespace ASP
         Public Sub __DataBind__control58(ByVal sender As Object, ByVal e As EventArgs)
             Dim target As DataBoundLiteralControl = CType(sender, DataBoundLiteralControl)
             Dim Container As RepeaterItem = CType(target.BindingContainer, RepeaterItem)
-            target.SetDataBoundString(0, Convert.ToString(Container.DataItem("CBC_CALLEDREASON"), CultureInfo.CurrentCulture))
+            target.SetDataBoundString(0, HttpUtility.HtmlEncode(Convert.ToString(Container.DataItem("CBC_CALLEDREASON"), CultureInfo.CurrentCulture)))
         End Sub
 
         <DebuggerNonUserCode()> _

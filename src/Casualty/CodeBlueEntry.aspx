@@ -272,7 +272,7 @@
                             <td style="width: 30%;">
                                 <%#IIf(IIf(IsDBNull(Container.DataItem("CBC_ATTENDDOCODE")), "", Container.DataItem("CBC_ATTENDDOCODE").ToString().Trim()) <> "", Container.DataItem("doctorName"), "")%>
                                 <%#IIf(IIf(IsDBNull(Container.DataItem("CBC_ATTENDNRSLNO")), "", Container.DataItem("CBC_ATTENDNRSLNO").ToString().Trim()) <> "", Container.DataItem("NurseName"), "")%>
-                                <%#IIf(IIf(IsDBNull(Container.DataItem("CBC_ATTENDPERSON")), "", Container.DataItem("CBC_ATTENDPERSON").ToString().Trim()) <> "", Container.DataItem("CBC_ATTENDPERSON"), "")%>
+                                <%#:IIf(IIf(IsDBNull(Container.DataItem("CBC_ATTENDPERSON")), "", Container.DataItem("CBC_ATTENDPERSON").ToString().Trim()) <> "", Container.DataItem("CBC_ATTENDPERSON"), "")%>
                                 
                             </td>
                             <td style="width: 15%;">
@@ -371,10 +371,10 @@
                             </td>
                             <td style="width: 24%;">
                                 <%#Container.DataItem("CBC_SLNO")%>
-                                <input type="hidden" id="hidCbcSlNo" value='<%#Container.DataItem("CBC_SLNO")%>' runat="server" /><%#Container.DataItem("CBC_CALLEDPERSON")%>
+                                <input type="hidden" id="hidCbcSlNo" value='<%#Container.DataItem("CBC_SLNO")%>' runat="server" /><%#:Container.DataItem("CBC_CALLEDPERSON")%>
                             </td>
                             <td style="width: 24%;white-space:normal;">
-                                <%#Container.DataItem("CBC_CALLEDPERSON")%>
+                                <%#:Container.DataItem("CBC_CALLEDPERSON")%>
                                 <input id="hdncalledPerson" type="hidden" value='<%#Container.DataItem("CBC_CALLEDPERSON")%>' runat="server" />
                             </td>
                             <td style="width: 20%;">
@@ -382,7 +382,7 @@
                                 <input id="hdncalledDate" type="hidden" value='<%#Format(Container.DataItem("CBD_CALLEDDATE"), "dd/MM/yyyy hh:mm tt")%>' runat="server" />
                             </td>
                             <td style="width: 24%;white-space: normal">
-                                <%#Container.DataItem("CBC_CALLEDREASON")%>
+                                <%#:Container.DataItem("CBC_CALLEDREASON")%>
                                 <input id="hdnCalledReason" type="hidden" value='<%#Container.DataItem("CBC_CALLEDREASON")%>' runat="server" />
                             </td>
                             <td style="width: 3%;">
