@@ -78,6 +78,7 @@ Public Class PageSession
         If department <> "" Then Choose("TxtDepartmentlist", department.Substring(0, 3), department)
         Field("TxtStaffType").FindElement(By.CssSelector("option[value='" & staffType & "']")).Click()
         If staffType = "O" Then
+            Field("TxtStaff").Clear()
             Field("TxtStaff").SendKeys(staff)
         ElseIf staff <> "" Then
             Choose("TxtStaff", staff.Substring(0, 3), staff)

@@ -13,7 +13,7 @@ Public Class StaffRowTests
     End Sub
 
     <Fact>
-    Public Sub AddRow_RefusesBlankDepartmentInvalidStaffBlankArrivalAndDuplicates()
+    Public Sub AddRow_RefusesBlankDepartmentInvalidStaffBlankArrivalAndDuplicates_AddsANameWithAnApostrophe()
         page.PostBack("imgAdd")
         Assert.Equal("Department cannot be blank", page.Warning())
 
@@ -34,7 +34,8 @@ Public Class StaffRowTests
         page.AddStaff("Cardiology", "D", "Anil Kumar", "10:40 AM")
         page.AddStaff("Cardiology", "D", "Anil Kumar", "10:50 AM")
         Assert.Equal("Data Already added", page.Warning())
-        Assert.Equal({"1 Cardiology Doctor Anil Kumar 10:40 AM"}, page.Rows("Rptprocedreqdiv"))
+        page.AddStaff("Emergency Medicine", "O", "Ann O'Neil", "10:50 AM")
+        Assert.Equal({"1 Cardiology Doctor Anil Kumar 10:40 AM", "2 Emergency Medicine Others Ann O'Neil 10:50 AM"}, page.Rows("Rptprocedreqdiv"))
     End Sub
 
     <Fact>

@@ -464,13 +464,13 @@ Partial Class Casualty_CodeBlueEntry
                     If Not (_objdt.Select("ItemSlno='" & CType(_ctlTarget1.FindControl("hidFootItemSlno"), HtmlInputHidden).Value & "'").Count = 0) And hdnMode.Value = "E" Then
                         _drobj = _objdt.Select("ItemSlno='" & CType(_ctlTarget1.FindControl("hidFootItemSlno"), HtmlInputHidden).Value & "'").FirstOrDefault
                         _drobj("Edited") = 1
-                        If _objdt.Select("DP_CODE='" & CType(_ctlTarget1.FindControl("hidFootDepartmentCode"), HtmlInputHidden).Value & "' AND CBC_ATTENDTYPE='" & CType(_ctlTarget1.FindControl("TxtStaffType"), HtmlSelect).Value & "' AND (CBC_ATTENDDOCODE='" & CType(_ctlTarget1.FindControl("hidFootStaffCode"), HtmlInputHidden).Value & "' OR CBC_ATTENDNRSLNO='" & CType(_ctlTarget1.FindControl("hidFootStaffCode"), HtmlInputHidden).Value & "' OR CBC_ATTENDPERSON='" & CType(_ctlTarget1.FindControl("hidFootStaffName"), HtmlInputHidden).Value & "') AND CBD_ATTENDTIME='" & CType(_ctlTarget1.FindControl("TxtArrivedTime"), HtmlInputControl).Value & "'").Count = 0 Then
+                        If _objdt.Select("DP_CODE='" & CType(_ctlTarget1.FindControl("hidFootDepartmentCode"), HtmlInputHidden).Value & "' AND CBC_ATTENDTYPE='" & CType(_ctlTarget1.FindControl("TxtStaffType"), HtmlSelect).Value & "' AND (CBC_ATTENDDOCODE='" & CType(_ctlTarget1.FindControl("hidFootStaffCode"), HtmlInputHidden).Value & "' OR CBC_ATTENDNRSLNO='" & CType(_ctlTarget1.FindControl("hidFootStaffCode"), HtmlInputHidden).Value & "' OR CBC_ATTENDPERSON='" & CType(_ctlTarget1.FindControl("hidFootStaffName"), HtmlInputHidden).Value.Replace("'", "''") & "') AND CBD_ATTENDTIME='" & CType(_ctlTarget1.FindControl("TxtArrivedTime"), HtmlInputControl).Value & "'").Count = 0 Then
                             _blnAdded = True
                         Else
                             _blnAdded = False
                         End If
                     ElseIf CType(_ctlTarget1.FindControl("TxtStaffType"), HtmlSelect).Value = "O" Then
-                        If _objdt.Select("DP_CODE='" & CType(_ctlTarget1.FindControl("hidFootDepartmentCode"), HtmlInputHidden).Value & "' AND CBC_ATTENDTYPE='" & _StaffType & "' AND CBC_ATTENDPERSON='" & CType(_ctlTarget1.FindControl("hidFootStaffName"), HtmlInputHidden).Value & "'").Count = 0 Then
+                        If _objdt.Select("DP_CODE='" & CType(_ctlTarget1.FindControl("hidFootDepartmentCode"), HtmlInputHidden).Value & "' AND CBC_ATTENDTYPE='" & _StaffType & "' AND CBC_ATTENDPERSON='" & CType(_ctlTarget1.FindControl("hidFootStaffName"), HtmlInputHidden).Value.Replace("'", "''") & "'").Count = 0 Then
                             _drobj = _objdt.NewRow
                             _sln = _sln + 1
                             _drobj("SlNo") = _sln
@@ -482,7 +482,7 @@ Partial Class Casualty_CodeBlueEntry
 
                         End If
                     Else
-                        If _objdt.Select("DP_CODE='" & CType(_ctlTarget1.FindControl("hidFootDepartmentCode"), HtmlInputHidden).Value & "' AND CBC_ATTENDTYPE='" & CType(_ctlTarget1.FindControl("TxtStaffType"), HtmlSelect).Value & "' AND (CBC_ATTENDDOCODE='" & CType(_ctlTarget1.FindControl("hidFootStaffCode"), HtmlInputHidden).Value & "' OR CBC_ATTENDNRSLNO='" & CType(_ctlTarget1.FindControl("hidFootStaffCode"), HtmlInputHidden).Value & "' OR CBC_ATTENDPERSON='" & CType(_ctlTarget1.FindControl("hidFootStaffName"), HtmlInputHidden).Value & "') ").Count = 0 Then
+                        If _objdt.Select("DP_CODE='" & CType(_ctlTarget1.FindControl("hidFootDepartmentCode"), HtmlInputHidden).Value & "' AND CBC_ATTENDTYPE='" & CType(_ctlTarget1.FindControl("TxtStaffType"), HtmlSelect).Value & "' AND (CBC_ATTENDDOCODE='" & CType(_ctlTarget1.FindControl("hidFootStaffCode"), HtmlInputHidden).Value & "' OR CBC_ATTENDNRSLNO='" & CType(_ctlTarget1.FindControl("hidFootStaffCode"), HtmlInputHidden).Value & "' OR CBC_ATTENDPERSON='" & CType(_ctlTarget1.FindControl("hidFootStaffName"), HtmlInputHidden).Value.Replace("'", "''") & "') ").Count = 0 Then
                             _drobj = _objdt.NewRow
                             _sln = _sln + 1
                             _drobj("SlNo") = _sln
@@ -529,7 +529,7 @@ Partial Class Casualty_CodeBlueEntry
 
                     _drobj("CBD_ATTENDTIME") = CType(_ctlTarget1.FindControl("TxtArrivedTime"), HtmlInputControl).Value
                     _drobj("AttendTime") = CType(_ctlTarget1.FindControl("TxtArrivedTime"), HtmlInputControl).Value
-                    If _objdt.Select("DP_CODE='" & CType(_ctlTarget1.FindControl("hidFootDepartmentCode"), HtmlInputHidden).Value & "' AND CBC_ATTENDTYPE='" & CType(_ctlTarget1.FindControl("TxtStaffType"), HtmlSelect).Value & "' AND (CBC_ATTENDDOCODE='" & CType(_ctlTarget1.FindControl("hidFootStaffCode"), HtmlInputHidden).Value & "' OR CBC_ATTENDNRSLNO='" & CType(_ctlTarget1.FindControl("hidFootStaffCode"), HtmlInputHidden).Value & "' OR CBC_ATTENDPERSON='" & CType(_ctlTarget1.FindControl("hidFootStaffName"), HtmlInputHidden).Value & "') ").Count = 0 Then
+                    If _objdt.Select("DP_CODE='" & CType(_ctlTarget1.FindControl("hidFootDepartmentCode"), HtmlInputHidden).Value & "' AND CBC_ATTENDTYPE='" & CType(_ctlTarget1.FindControl("TxtStaffType"), HtmlSelect).Value & "' AND (CBC_ATTENDDOCODE='" & CType(_ctlTarget1.FindControl("hidFootStaffCode"), HtmlInputHidden).Value & "' OR CBC_ATTENDNRSLNO='" & CType(_ctlTarget1.FindControl("hidFootStaffCode"), HtmlInputHidden).Value & "' OR CBC_ATTENDPERSON='" & CType(_ctlTarget1.FindControl("hidFootStaffName"), HtmlInputHidden).Value.Replace("'", "''") & "') ").Count = 0 Then
                         _objdt.Rows.Add(_drobj)
                         _blnAdded = True
                     Else
