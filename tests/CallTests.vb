@@ -33,7 +33,7 @@ Public Class CallTests
     End Sub
 
     <Fact>
-    Public Sub Save_RefusesNoCalledPersonNoCalledTimeNoStaffAndArrivalBeforeTheCall()
+    Public Sub Save_RefusesNoCalledPersonNoCalledTimeNoStaffAndArrivalBeforeTheCall_StoresAnArrivalAfterMidnight()
         page.Field("txtDocName").Clear()
         page.PostBack("btSave")
         Assert.Equal("Please Enter The Called Person", page.Warning())
@@ -50,8 +50,15 @@ Public Class CallTests
         page.PostBack("btSave")
         Assert.Equal("Arrived time must be greater than called time", page.Warning())
 
+        page.SetValue("TxtCalledDateTime", page.CallDate & " 11:50 PM")
+        page.PostBackOnRow("imgEdit", 0)
+        page.Driver.ExecuteScript("$('#TxtArrivedTime').val('12:05 AM').change();")
+        page.PostBack("imgAdd")
+        page.PostBack("btSave")
         page.PostBack("btnView")
-        Assert.Empty(page.Rows("RptitemDetails"))
+        Assert.Single(page.Rows("RptitemDetails"))
+        page.PostBackOnRow("imgView", 0)
+        Assert.Equal({"1 Cardiology Doctor Anil Kumar 12:05 AM"}, page.Rows("Rptprocedreqdiv"))
     End Sub
 
     <Fact>

@@ -166,6 +166,10 @@ Partial Class Casualty_CodeBlueEntry
                     End If
 
                     _arrivedTime = CDate(_calldate.ToShortDateString & " " & _time)
+                    ' A morning arrival for an evening call is on the next day
+                    If _calldate.Hour >= 12 AndAlso _arrivedTime.Hour < 12 Then
+                        _arrivedTime = _arrivedTime.AddDays(1)
+                    End If
 
 
                     If hdnedit.Value = "E" AndAlso _calldate > _arrivedTime Then

@@ -42,13 +42,14 @@ function DrawPicker() {
     ChangeTypemandatory();
 }
 
-// The arrival time picker's earliest time: the called time that HidMinTime holds ("00:00" when there is none);
+// The arrival time picker's earliest time: the called time that HidMinTime holds ("00:00" when there is none), while
+// it is in the morning (after an evening call, the arrival can be in the morning after midnight);
 // setting it on a filled field rewrites the field and starts its change check, so it is set on the field emptied
 // and the arrival time is put back
 function SetDateTimePicker() {
     DrawPicker();
     var minTime = $('#HidMinTime').val(), arrived = $('#TxtArrivedTime').val();
-    $('#TxtArrivedTime.hasDatepicker').val('').timepicker('option', 'minTime', isValidTime(minTime) ? minTime : null).val(arrived);
+    $('#TxtArrivedTime.hasDatepicker').val('').timepicker('option', 'minTime', isValidTime(minTime) && /AM$/i.test(minTime) ? minTime : null).val(arrived);
 }
 
 // Nurses and doctors are looked up by name; the name of another person is typed, and kept as it is
@@ -65,10 +66,12 @@ function isValidTime(text) {
     return /^(0?[1-9]|1[0-2]):[0-5][0-9] [AP]M$/i.test(text);
 }
 
-// True when the time in timeField is not before the time of the called date and time in calledField
+// True when the time in timeField is not before the time of the called date and time in calledField, or is in the
+// morning after an evening call (after midnight)
 function MinTimeReached(timeField, calledField) {
     var called = $(calledField).val().substr(11);
-    return !isValidTime(called) || minutesOfDay($(timeField).val()) >= minutesOfDay(called);
+    return !isValidTime(called) || minutesOfDay($(timeField).val()) >= minutesOfDay(called) ||
+        /PM$/i.test(called) && /AM$/i.test($(timeField).val());
 }
 
 function minutesOfDay(time) {
