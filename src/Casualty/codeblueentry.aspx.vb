@@ -123,8 +123,11 @@ Partial Class Casualty_CodeBlueEntry
 
             _codeBluedto.DO_CODE = Request("DoCode")
             Dim _calldate As New DateTime
-            If _genFunc.ConvertToDate(TxtCalledDateTime.Value, _calldate, "dd/MM/yyyy hh:mm tt") Then
-
+            If Not _genFunc.ConvertToDate(TxtCalledDateTime.Value, _calldate, "dd/MM/yyyy hh:mm tt") Then
+                _genFunc.RunScript(Me, "ShowError('Warning','Please Enter Called Date & Time');")
+                TxtCalledDateTime.Focus()
+                _genFunc.RunScript(Me, "DrawPicker();")
+                Exit Sub
             End If
 
             _codeBluedto.CBD_CALLEDDATE = _calldate
@@ -260,6 +263,7 @@ Partial Class Casualty_CodeBlueEntry
             hdnChanged.Value = "0"
         Catch ex As Exception
             _genFunc.AddToLogFile("Method : " & MethodBase.GetCurrentMethod().Name & " , Exception: " & ex.Message & " Exception Path : " & HttpContext.Current.Request.RawUrl, ex)
+            ShowMessage("Procedure Request Not Saved", True)
             btSave.Enabled = True
         End Try
 
