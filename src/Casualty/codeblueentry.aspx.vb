@@ -711,7 +711,7 @@ Partial Class Casualty_CodeBlueEntry
 
 
     Protected Sub RptProcedReq_ItemDataBound(ByVal sender As Object, ByVal e As System.Web.UI.WebControls.RepeaterItemEventArgs) Handles RptProcedReq.ItemDataBound
-        If (e.Item.ItemType = ListItemType.Item Or e.Item.ItemType = ListItemType.AlternatingItem) AndAlso CType(CType(e.Item.FindControl("hidRemoved"), HtmlInputHidden), HtmlInputHidden).Value = "1" Then
+        If (e.Item.ItemType = ListItemType.Item Or e.Item.ItemType = ListItemType.AlternatingItem) AndAlso CType(e.Item.FindControl("hidRemoved"), HtmlInputHidden).Value = "1" Then
             e.Item.Visible = False
         End If
 
@@ -733,9 +733,9 @@ Partial Class Casualty_CodeBlueEntry
                 _SlNo = e.CommandArgument.ToString()
                 _footdepartmentlist = ""
                 _departmentlist = ""
-                txtDocName.Value = CType(CType(e.Item.FindControl("hdncalledPerson"), HtmlInputHidden), HtmlInputHidden).Value
-                txtRemarks.Value = CType(CType(e.Item.FindControl("hdnCalledReason"), HtmlInputHidden), HtmlInputHidden).Value
-                TxtCalledDateTime.Value = CType(CType(e.Item.FindControl("hdncalledDate"), HtmlInputHidden), HtmlInputHidden).Value
+                txtDocName.Value = CType(e.Item.FindControl("hdncalledPerson"), HtmlInputHidden).Value
+                txtRemarks.Value = CType(e.Item.FindControl("hdnCalledReason"), HtmlInputHidden).Value
+                TxtCalledDateTime.Value = CType(e.Item.FindControl("hdncalledDate"), HtmlInputHidden).Value
                 Dim _timeStr As String = ""
                 Dim _time As New Date
 
